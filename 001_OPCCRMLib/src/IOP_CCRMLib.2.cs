@@ -246,6 +246,14 @@ namespace OP_CCRMLib
         [System.Runtime.InteropServices.DispIdAttribute(2682)]
         public virtual extern void SprawdzDokumenty();
         
+        public virtual extern int PodmiotTyp { get; set; }
+        
+        public virtual extern int PodID { get; set; }
+        
+        public virtual extern string Temat { get; set; }
+        
+        public virtual extern string Opis { get; set; }
+        
         /// <summary>
         /// GetClassInfo is declared twice, once public and once as the explicit IProvideClassInfo2
         /// member. This is because IProvideClassInfo2 repeats the inherited slot in its own vtable,
@@ -370,5 +378,111 @@ namespace OP_CCRMLib
         extern void CDNLib.IProvideClassInfo2.GetClassInfo([System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.TypeToTypeInfoMarshaler, CustomM" +
             "arshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")] out System.Type ppTI);
         public virtual extern void GetGUID([System.Runtime.InteropServices.InAttribute()] uint dwGuidKind, out System.Guid pGUID);
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("2F7520E1-BC8D-4943-9188-E45A87F8863A")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(DokCyklicznyClass))]
+    public interface DokCykliczny : IDokCykliczny
+    {
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("BB15B4BD-F8EB-453C-BDD3-18A63D653EE8")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(FaCyklicznaClass))]
+    public interface FaCykliczna : IFaCykliczna
+    {
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("E9018379-AC6F-4273-BF3C-3F6D45211F5B")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(FaCyklicznaElementClass))]
+    public interface FaCyklicznaElement : IFaCyklicznaElement
+    {
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("341933F6-61B1-4AA9-A539-CED0095E9B2B")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(FaCyklicznaKntClass))]
+    public interface FaCyklicznaKnt : IFaCyklicznaKnt
+    {
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("593AB2A2-B13D-41B8-8A6A-45A95D92E862")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(FaCyklicznaTwrKntClass))]
+    public interface FaCyklicznaTwrKnt : IFaCyklicznaTwrKnt
+    {
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("FE50EF9C-A6A1-49CC-BBC8-EF71F8263061")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(FaCykliczneClass))]
+    public interface FaCykliczne : CDNBase.IAdoCollection
+    {
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("9E8B4E76-BE3C-4482-A06E-740263BE6751")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(KontaktClass))]
+    public interface Kontakt : IKontakt, _IKontaktEvents_Event
+    {
+        
+        int PodmiotTyp { get; set; }
+        
+        int PodID { get; set; }
+        
+        string Temat { get; set; }
+        
+        string Opis { get; set; }
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.GuidAttribute("FE50EF9C-A6A1-49CC-BBC8-EF71F8263061")]
+    [System.Runtime.InteropServices.CoClassAttribute(typeof(KontaktyClass))]
+    public interface Kontakty : CDNBase.IAdoCollection
+    {
+    }
+
+    [System.Runtime.InteropServices.ComImportAttribute()]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4096)))]
+    [System.Runtime.InteropServices.GuidAttribute("BEF4789B-4EC8-4205-AE48-94E2132189E5")]
+    public interface _IKontaktEvents
+    {
+    }
+
+    [System.Runtime.InteropServices.ComEventInterfaceAttribute(typeof(_IKontaktEvents), typeof(_IKontaktEvents_EventProvider))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
+    public interface _IKontaktEvents_Event
+    {
+    }
+
+    internal sealed partial class _IKontaktEvents_EventProvider
+    {
+        
+        /// <summary>
+        /// Unadvises every sink helper still attached and releases the connection point.
+        /// </summary>
+        public void Finalize()
+        {
+            System.Threading.Monitor.Enter(this);
+            try
+            {
+                if (this.m_ConnectionPoint != null)
+                {
+                    foreach (_IKontaktEvents_SinkHelper helper in this.m_aEventSinkHelpers)
+                    {
+                        this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally
+            {
+                System.Threading.Monitor.Exit(this);
+            }
+        }
     }
 }
