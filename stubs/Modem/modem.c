@@ -58,7 +58,7 @@ static void load_inbox(void)
 
 static void cmgl(void)
 {
-    char buf[128];
+    char buf[128]; int listed = 0;
     load_inbox();
     for (int i = 0; i < nsim; i++) {
         if (sim[i].read) continue;
@@ -69,9 +69,10 @@ static void cmgl(void)
         strftime(buf, sizeof buf, "\",,\"%y/%m/%d,%H:%M:%S", &tm); put(buf);
         snprintf(buf, sizeof buf, "%c%02d\"\r\n", q < 0 ? '-' : '+', abs(q)); put(buf);
         put(sim[i].text);
-        sim[i].read = 1;
+        sim[i].read = listed = 1;
     }
-    put("\r\n"); reply("OK");
+    if (listed) put("\r\n");
+    reply("OK");
 }
 
 static void cmgd_read(void)
@@ -149,7 +150,7 @@ int main(int argc, char **argv)
             if (len + 1 >= cap) acc = realloc(acc, cap = cap ? cap * 2 : 256);
             if (pending[0]) {                 /* SMS text mode: until Ctrl-Z */
                 if (ch == 0x1A) { acc[len] = 0; len = 0; sent(acc); }
-                else acc[len++] = ch;
+                else if (len || (ch != '\r' && ch != '\n')) acc[len++] = ch; /* skip the LF after the command's CR */
             } else if (ch == '\r' || ch == '\n') { /* command mode */
                 acc[len] = 0;
                 if (len) { len = 0; command(acc); }
