@@ -1,0 +1,73 @@
+Public Class Testy_CRM
+
+    Private Shared Sub Dodaj_Kontrahenta()
+        Tabela_WykonajPolecenie("insert into CDN.Kontrahenci (Knt_KntID, Knt_Nazwa1, Knt_Nazwa2, Knt_Nazwa3, Knt_Telefon1, Knt_Telefon2) values (42,'Firma','A','B','+48600100200','')", False)
+    End Sub
+
+    Private Shared Function Dodaj_Wiersz(ByVal _Pytanie As String, ByVal _Odpowiedz As String) As Integer
+        Return Tabela_Insert("dbo.JK_SMS_Z", "SMS_Z_Telefon, SMS_Z_Tel_Rozp, SMS_Z_Data, SMS_Z_Pytanie, SMS_Z_Rozpoznane, SMS_Z_Odpowiedz, SMS_Z_Wyslane, SMS_Z_KntID, SMS_Z_CRM_O, SMS_Z_CRM_W",
+                             "'+48600100200',1,'d','" & _Pytanie & "',1,'" & _Odpowiedz & "',0,42,0,0", "SMS_Z_ID", "SMS_Z_ID", False)
+    End Function
+
+    <Fact>
+    Public Sub Rozpoznany_telefon_zapisuje_pytanie_w_CRM_raz()
+        Na_UI(Sub()
+                  Try
+                      Dim f = Forma()
+                      f.TSB_K.Checked = False
+                      Dodaj_Kontrahenta()
+                      _Czy_CRM = True
+                      Dodaj_SMS("+48600100200", "Saldo")
+                      Odczytaj_SMSy()
+                      Rozkoduj_SMS()
+                      Rozpoznaj_Telefony()
+                      Dim _Kontakty = File.ReadAllLines(Kontakty_CRM)
+                      Assert.Single(_Kontakty)
+                      Assert.Matches("^[\d-]+ [\d:]+\tFirma\tPodmiotTyp=1\tPodID=42\tTemat=Saldo\tOpis=Pytanie: Saldo$", _Kontakty(0))
+                      Dim _Wiersz = Wiersze("")(0)
+                      Assert.Equal(1, CInt(_Wiersz("SMS_Z_CRM_O")))
+                      Dodaj_Dokument_CRM_O(_Wiersz("SMS_Z_ID"))
+                      Assert.Single(File.ReadAllLines(Kontakty_CRM))
+                      Assert.Empty(Komunikaty)
+                  Finally
+                      _Czy_CRM = False
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Wyslana_odpowiedz_zapisuje_pytanie_i_odpowiedz_w_CRM()
+        Na_UI(Sub()
+                  Try
+                      Forma()
+                      Dodaj_Kontrahenta()
+                      _Czy_CRM = True
+                      Dim _ID = Dodaj_Wiersz("Saldo", "Saldo 100 PLN")
+                      Dodaj_Dokument_CRM_W(0)
+                      Assert.Empty(File.ReadAllLines(Kontakty_CRM))
+                      Dodaj_Dokument_CRM_W(_ID)
+                      Dim _Kontakty = File.ReadAllLines(Kontakty_CRM)
+                      Assert.Single(_Kontakty)
+                      Assert.EndsWith(vbTab & "PodID=42" & vbTab & "Temat=Saldo" & vbTab & "Opis=Pytanie: Saldo |  | Odpowiedź: Saldo 100 PLN", _Kontakty(0))
+                      Assert.Empty(Komunikaty)
+                  Finally
+                      _Czy_CRM = False
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Bez_CRM_nic_nie_jest_zapisywane()
+        Na_UI(Sub()
+                  Forma()
+                  Dodaj_Kontrahenta()
+                  _Czy_CRM = False
+                  Dim _ID = Dodaj_Wiersz("Saldo", "Saldo 100 PLN")
+                  Dodaj_Dokument_CRM_O(_ID)
+                  Dodaj_Dokument_CRM_W(_ID)
+                  Assert.Empty(File.ReadAllLines(Kontakty_CRM))
+                  Assert.Equal(0, CInt(Wiersze("")(0)("SMS_Z_CRM_O")))
+              End Sub)
+    End Sub
+
+End Class
