@@ -534,7 +534,7 @@ Module Module_Powiadomienia_SMS
             _SerialPort.Write(_wiadomosc & Chr(26) & vbCrLf)
             System.Threading.Thread.Sleep(1000)
 
-            JK_Progres_Ukryj(Form_Konfiguracja_Progress)
+            JK_Progres_Ukryj(Form_Powiadomienia_SMS_Progress)
             Form_Powiadomienia_SMS.TSL_Status2.Text = "Status: czuwanie..."
 
             readserial = _SerialPort.ReadExisting()
@@ -561,7 +561,7 @@ Module Module_Powiadomienia_SMS
         End Try
 
 
-        JK_Progres_Ukryj(Form_Konfiguracja_Progress)
+        JK_Progres_Ukryj(Form_Powiadomienia_SMS_Progress)
         Form_Powiadomienia_SMS.TSL_Status2.Text = "Status: czuwanie..."
 
 
