@@ -103,10 +103,10 @@ Public Module Srodowisko
     End Function
 
     ' A row of dbo.JK_SMS_Z as Rozkoduj_SMS and the later steps leave it.
-    Public Sub Dodaj_Wiersz(ByVal _Telefon As String, ByVal _Pytanie As String, ByVal _KntID As Integer, ByVal _Odpowiedz As String)
-        Tabela_Insert("dbo.JK_SMS_Z", "SMS_Z_Telefon, SMS_Z_Tel_Rozp, SMS_Z_Data, SMS_Z_Pytanie, SMS_Z_Rozpoznane, SMS_Z_Odpowiedz, SMS_Z_Wyslane, SMS_Z_KntID, SMS_Z_CRM_O, SMS_Z_CRM_W",
+    Public Function Dodaj_Wiersz(ByVal _Telefon As String, ByVal _Pytanie As String, ByVal _KntID As Integer, ByVal _Odpowiedz As String) As Integer
+        Return Tabela_Insert("dbo.JK_SMS_Z", "SMS_Z_Telefon, SMS_Z_Tel_Rozp, SMS_Z_Data, SMS_Z_Pytanie, SMS_Z_Rozpoznane, SMS_Z_Odpowiedz, SMS_Z_Wyslane, SMS_Z_KntID, SMS_Z_CRM_O, SMS_Z_CRM_W",
                       "'" & _Telefon & "'," & If(_KntID <> 0, 1, 0) & ",'26/12/15,10:00:00+04','" & _Pytanie & "'," & If(_Odpowiedz <> "", 1, 0) & ",'" & _Odpowiedz & "',0," & _KntID & ",0,0", "SMS_Z_ID", "SMS_Z_ID", False)
-    End Sub
+    End Function
 
     Public Sub Dodaj_Kontrahenta()
         Tabela_WykonajPolecenie("insert into CDN.Kontrahenci (Knt_KntID, Knt_Nazwa1, Knt_Nazwa2, Knt_Nazwa3, Knt_Telefon1, Knt_Telefon2) values (42,'Firma','Jan','Kowalski','+48221234567','+48600100200')", False)

@@ -66,7 +66,7 @@ Public Class Testy_Biblioteka
     End Sub
 
     <Fact>
-    Public Sub Ustal_Connection_bez_wartosci_w_rejestrze_i_bez_serwera()
+    Public Sub Ustal_Connection_bez_wartosci_i_z_zepsutym_haslem()
         Na_UI(Sub()
                   Przygotuj()
                   Rejestr_Zapisz("Serwer_Haslo", Nothing)
@@ -77,7 +77,7 @@ Public Class Testy_Biblioteka
                   Assert.Contains("Serwer_Haslo", Komunikaty(0))
 
                   Przygotuj()
-                  Rejestr_Zapisz("Serwer_Nazwa", "127.0.0.1,1")
+                  Rejestr_Zapisz("Serwer_Haslo", "to nie jest szyfr")
                   Ustal_Connection(_Forma)
                   Assert.Equal(False, _Forma.Tag)
                   Assert.Single(Komunikaty)

@@ -1,14 +1,5 @@
 Public Class Testy_CRM
 
-    Private Shared Sub Dodaj_Kontrahenta()
-        Tabela_WykonajPolecenie("insert into CDN.Kontrahenci (Knt_KntID, Knt_Nazwa1, Knt_Nazwa2, Knt_Nazwa3, Knt_Telefon1, Knt_Telefon2) values (42,'Firma','A','B','+48600100200','')", False)
-    End Sub
-
-    Private Shared Function Dodaj_Wiersz(ByVal _Pytanie As String, ByVal _Odpowiedz As String) As Integer
-        Return Tabela_Insert("dbo.JK_SMS_Z", "SMS_Z_Telefon, SMS_Z_Tel_Rozp, SMS_Z_Data, SMS_Z_Pytanie, SMS_Z_Rozpoznane, SMS_Z_Odpowiedz, SMS_Z_Wyslane, SMS_Z_KntID, SMS_Z_CRM_O, SMS_Z_CRM_W",
-                             "'+48600100200',1,'d','" & _Pytanie & "',1,'" & _Odpowiedz & "',0,42,0,0", "SMS_Z_ID", "SMS_Z_ID", False)
-    End Function
-
     <Fact>
     Public Sub Rozpoznany_telefon_zapisuje_pytanie_w_CRM_raz()
         Na_UI(Sub()
@@ -42,7 +33,7 @@ Public Class Testy_CRM
                       Forma()
                       Dodaj_Kontrahenta()
                       _Czy_CRM = True
-                      Dim _ID = Dodaj_Wiersz("Saldo", "Saldo 100 PLN")
+                      Dim _ID = Dodaj_Wiersz("+48600100200", "Saldo", 42, "Saldo 100 PLN")
                       Dodaj_Dokument_CRM_W(0)
                       Assert.Empty(File.ReadAllLines(Kontakty_CRM))
                       Dodaj_Dokument_CRM_W(_ID)
@@ -62,7 +53,7 @@ Public Class Testy_CRM
                   Forma()
                   Dodaj_Kontrahenta()
                   _Czy_CRM = False
-                  Dim _ID = Dodaj_Wiersz("Saldo", "Saldo 100 PLN")
+                  Dim _ID = Dodaj_Wiersz("+48600100200", "Saldo", 42, "Saldo 100 PLN")
                   Dodaj_Dokument_CRM_O(_ID)
                   Dodaj_Dokument_CRM_W(_ID)
                   Assert.Empty(File.ReadAllLines(Kontakty_CRM))
