@@ -48,7 +48,7 @@ namespace CDNBase
             switch (name.ToUpperInvariant())
             {
                 case "CDN.KONTAKTY": return new Kontakty(this);
-                case "CDN.KONTRAHENCI": return new Kontrahenci(this);
+                case "CDN.KONTRAHENCI": return new Kontrahenci();
                 default: throw new ArgumentException("Unknown object: " + name);
             }
         }
@@ -69,10 +69,6 @@ namespace CDNBase
 
     internal class Kontrahenci : ICollection
     {
-        private readonly AdoSession session;
-
-        public Kontrahenci(AdoSession session) { this.session = session; }
-
         public object this[object vIndex]
         {
             get
@@ -83,9 +79,8 @@ namespace CDNBase
             }
         }
 
-        public ISession Session { get { return session; } }
-
         public System.Collections.IEnumerator GetEnumerator() { throw new NotSupportedException(); }
+        public ISession Session { get { throw new NotSupportedException(); } }
         public int Count { get { throw new NotSupportedException(); } }
         public object AddNew(object vClone) { throw new NotSupportedException(); }
         public void Delete(object vWhere) { throw new NotSupportedException(); }
@@ -105,11 +100,10 @@ namespace CDNBase
             return k;
         }
 
-        public ISession get_Session() { return session; }
-        public int get_Count() { return session.Added.Count; }
-
         public System.Collections.IEnumerator GetEnumerator() { throw new NotSupportedException(); }
         public object get_Item(object vIndex) { throw new NotSupportedException(); }
+        public int get_Count() { throw new NotSupportedException(); }
+        public ISession get_Session() { throw new NotSupportedException(); }
         public void Delete(object vWhere) { throw new NotSupportedException(); }
         public void Resync(object vWhere) { throw new NotSupportedException(); }
         public ADODB.Recordset get_Recordset() { throw new NotSupportedException(); }
