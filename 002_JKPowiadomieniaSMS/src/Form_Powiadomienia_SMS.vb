@@ -12,7 +12,7 @@ Public Class Form_Powiadomienia_SMS
 
     ''' <summary>
     ''' Polling is paused while the dialog is open, because Tick exits whenever TSB_C is unchecked.
-    ''' The user's previous TSB_C setting is restored afterwards.
+    ''' The user's previous TSB_C setting is restored afterwards, and the timer runs again.
     ''' </summary>
     Public Overrides Sub _TitleButton_Konfiguracja_Call()
         Dim _Wcisniety_NewGridRadio As Boolean = TSB_C.Checked
@@ -22,6 +22,7 @@ Public Class Form_Powiadomienia_SMS
         Form_Konfiguracja.ShowDialog(Me)
 
         TSB_C.Checked = _Wcisniety_NewGridRadio
+        Timer1.Enabled = True
 
     End Sub
     Private Sub Form_Powiadomienia_SMS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

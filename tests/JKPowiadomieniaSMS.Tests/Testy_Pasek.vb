@@ -15,7 +15,8 @@ Public Class Testy_Pasek
                   f.TSB_Wiadomosc_SMS.PerformClick()
                   Assert.Equal(200, f.Panel_Wiadomosc_SMS.Height)
 
-                  ' While the configuration is open, checking is paused; afterwards TSB_C is as it was.
+                  ' While the configuration is open, checking is paused; afterwards TSB_C is as it was
+                  ' and the timer runs again.
                   Dim _W_Trakcie As Boolean() = Nothing
                   Using _Zamykanie As New Timer With {.Interval = 300}
                       AddHandler _Zamykanie.Tick, Sub()
@@ -30,6 +31,8 @@ Public Class Testy_Pasek
                   End Using
                   Assert.Equal({False, False}, _W_Trakcie)
                   Assert.True(f.TSB_C.Checked)
+                  Assert.True(f.Timer1.Enabled)
+                  f.Timer1.Enabled = False
               End Sub)
     End Sub
 
