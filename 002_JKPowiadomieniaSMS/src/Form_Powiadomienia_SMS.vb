@@ -180,8 +180,8 @@ Public Class Form_Powiadomienia_SMS
         ' The row index is saved before the grid is reloaded, so the same position can be selected
         ' again afterwards. A row must be selected.
         Dim _index As Integer = DGV_Pytania.SelectedRows(0).Index
-        Wyslij_SMS(Label_nr_Telefonu.Text, TextBox_Wyslana_ODP.Text, DGV_Pytania.SelectedRows(0).Cells("DGV_Pytania_ID").Value)
-        Tabela_WykonajPolecenie("update dbo.JK_SMS_Z set SMS_Z_Wyslane=1 where SMS_Z_ID=" & CInt(DGV_Pytania.SelectedRows(0).Cells("DGV_Pytania_ID").Value), False)
+        If Wyslij_SMS(Label_nr_Telefonu.Text, TextBox_Wyslana_ODP.Text, DGV_Pytania.SelectedRows(0).Cells("DGV_Pytania_ID").Value) Then _
+            Tabela_WykonajPolecenie("update dbo.JK_SMS_Z set SMS_Z_Wyslane=1 where SMS_Z_ID=" & CInt(DGV_Pytania.SelectedRows(0).Cells("DGV_Pytania_ID").Value), False)
         Call Wczytaj_Pytania()
         Timer1.Enabled = True
         DGV_Pytania.Rows(_index).Selected = True

@@ -84,6 +84,7 @@ Module GenerujDokumenty
             Try
                 Zapis_Sesji()
             Catch ex As Exception
+                Throw
             End Try
         Catch ex As Exception
             ' The inner exception's message is shown when present.

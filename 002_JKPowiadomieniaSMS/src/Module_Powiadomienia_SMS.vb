@@ -77,6 +77,8 @@ Module Module_Powiadomienia_SMS
 
                         System.Threading.Thread.Sleep(5000)
 
+                        If InStrRev(Right(readserial, 11), "OK") = 0 Then Continue For
+
                         Tabela_WykonajPolecenie("update dbo.JK_SMS_Z set SMS_Z_Wyslane=1 where SMS_Z_ID=" & Wiersz("SMS_Z_ID"), False)
 
                         Dodaj_Dokument_CRM_W(Wiersz("SMS_Z_ID"))
@@ -541,7 +543,7 @@ Module Module_Powiadomienia_SMS
 
             System.Threading.Thread.Sleep(5000)
 
-            If InStrRev(Mid(readserial, readserial.Length - 10), "OK") <> 0 Then
+            If InStrRev(Right(readserial, 11), "OK") <> 0 Then
 
 
                 Wyslij_SMS = True
@@ -552,7 +554,7 @@ Module Module_Powiadomienia_SMS
 
             End If
 
-            Dodaj_Dokument_CRM_W(_ID_Wiadomosci)
+            If Wyslij_SMS Then Dodaj_Dokument_CRM_W(_ID_Wiadomosci)
 
         Catch ex As Exception
 

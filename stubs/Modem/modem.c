@@ -2,7 +2,8 @@
  * where no real modem exists. It serves a pseudo-terminal reachable through a
  * symlink (the program's COM_Port) and answers the text-mode AT commands the
  * program sends. Incoming SMS come from <inbox> ("<number> <text>" lines),
- * sent SMS are appended to <outbox> ("<number>\t<text>" lines).
+ * sent SMS are appended to <outbox> ("<number>\t<text>" lines); when <outbox>
+ * can't be written, the send fails (+CMS ERROR: 500) as on a modem without network.
  * Build: gcc -O2 -o modem modem.c -lutil
  * Usage: modem <device path> <inbox file> <outbox file> */
 #include <errno.h>
@@ -113,7 +114,7 @@ static void sent(const char *text)
     char buf[64];
     FILE *f = fopen(outbox, "a");
     if (f) { fprintf(f, "%s\t%s\n", pending, text); fclose(f); }
-    else perror("outbox");
+    else { perror("outbox"); pending[0] = 0; reply("+CMS ERROR: 500"); return; }
     printf("SMS to %s: %s\n", pending, text); fflush(stdout);
     pending[0] = 0;
     snprintf(buf, sizeof buf, "\r\n+CMGS: %d\r\n", ++nsent);

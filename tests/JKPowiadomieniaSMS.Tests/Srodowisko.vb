@@ -98,6 +98,18 @@ Public Module Srodowisko
         File.AppendAllText(Modem & ".inbox", _Numer & " " & _Tekst & vbLf)
     End Sub
 
+    ' Runs _Akcja while _Plik can't be written (a folder stands in its place), then leaves it empty.
+    Public Sub Bez_Zapisu(ByVal _Plik As String, ByVal _Akcja As Action)
+        File.Delete(_Plik)
+        Directory.CreateDirectory(_Plik)
+        Try
+            _Akcja()
+        Finally
+            Directory.Delete(_Plik)
+            File.WriteAllText(_Plik, "")
+        End Try
+    End Sub
+
     Public Function Wyslane(Optional ByVal _Modem As String = Nothing) As String()
         Return File.ReadAllLines(If(_Modem, Modem) & ".outbox")
     End Function

@@ -31,6 +31,10 @@ Public Class Testy_CRM
                   Dim _ID = Dodaj_Wiersz("+48600100200", "Saldo", 42, "Saldo 100 PLN")
                   Dodaj_Dokument_CRM_W(0)
                   Assert.Empty(File.ReadAllLines(Kontakty_CRM))
+                  ' A contact that the ERP can't save is reported.
+                  Bez_Zapisu(Kontakty_CRM, Sub() Dodaj_Dokument_CRM_W(_ID))
+                  Assert.Single(Komunikaty)
+                  Komunikaty.Clear()
                   Dodaj_Dokument_CRM_W(_ID)
                   Dim _Kontakty = File.ReadAllLines(Kontakty_CRM)
                   Assert.Single(_Kontakty)

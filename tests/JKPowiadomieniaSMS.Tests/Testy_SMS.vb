@@ -109,6 +109,10 @@ Public Class Testy_SMS
                   Dodaj_Wiersz("+48221234567", "Saldo", 42, "Saldo 7")
                   Wczytaj_Pytania()
                   f.DGV_Pytania.Rows(0).Selected = True
+                  ' A send that the modem refuses leaves the answer unsent.
+                  Bez_Zapisu(Modem & ".outbox", AddressOf f.Button_Wyslij_Odp.PerformClick)
+                  f.Timer1.Enabled = False
+                  Assert.Empty(Wiersze("SMS_Z_Wyslane=1"))
                   f.Button_Wyslij_Odp.PerformClick()
                   f.Timer1.Enabled = False
                   Assert.Equal({"+48600100200" & vbTab & "Saldo 5"}, Wyslane())
@@ -127,6 +131,9 @@ Public Class Testy_SMS
                   Tabela_Insert("dbo.JK_SMS_O", "SMS_O_Pytanie, SMS_O_Aktywne, SMS_O_Odpowiedz", "'saldo',1,'''Saldo 5'''", "SMS_O_ID", "SMS_O_ID", False)
                   Dodaj_Wiersz("+48600100200", "Saldo", 42, "Saldo 5")
                   Dodaj_Wiersz("+48600999999", "Co?", 0, "")
+                  ' An answer that the modem refuses stays unsent and goes out on the next check.
+                  Bez_Zapisu(Modem & ".outbox", AddressOf Wyslij_Odpowiedzi)
+                  Assert.Empty(Wiersze("SMS_Z_Wyslane=1"))
                   Wyslij_Odpowiedzi()
                   Wyslij_Odpowiedzi()
                   Assert.Equal({"+48600100200" & vbTab & "Saldo 5"}, Wyslane())
