@@ -10,7 +10,7 @@ dotnet build -c Release JKPowiadomieniaSMS.slnx -v q -nologo
 RUN=$PWD/run
 trap stubs_stop EXIT
 stubs_start "$RUN" 14330 ttyGSM
-BIN=$PWD/002_JKPowiadomieniaSMS/src/bin/Release/net48
+BIN=$PWD/JK_Powiadomienia_SMS/bin/Release/net48
 
 # The installer's registry values (HKEY_CURRENT_USER\Software\JK\Powiadomienia SMS); passwords go
 # through JK_Kr. No licence key is written: the program runs as a demo.

@@ -1,5 +1,5 @@
 // Stand-in for the ERP's type libraries (CDNBase, CDNLib) and ADO's (ADODB): there is no COM and
-// no ERP here. Only the types and members that the classes of 001_OPCCRMLib implement or take.
+// no ERP here. Only the types and members that the classes of OP_CCRMLib implement or take.
 namespace ADODB
 {
     public interface Recordset
