@@ -64,7 +64,7 @@ namespace OP_CCRMLib
             // it that way. If the container does not source that interface, this call throws a
             // COMException instead of returning a null point.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp, out pCP);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            this.m_ConnectionPoint = pCP;
             // Keeps every sink helper that gets advised, so that each helper's m_dwCookie is still
             // reachable when it has to be unadvised later.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
