@@ -15,13 +15,13 @@ Public Class Form_Powiadomienia_SMS
     ''' The user's previous TSB_C setting is restored afterwards, and the timer runs again.
     ''' </summary>
     Public Overrides Sub _TitleButton_Konfiguracja_Call()
-        Dim _Wcisniety_NewGridRadio As Boolean = TSB_C.Checked
+        Dim _Wcisniety_TSB_C As Boolean = TSB_C.Checked
 
         TSB_C.Checked = False
         Timer1.Enabled = False
         Form_Konfiguracja.ShowDialog(Me)
 
-        TSB_C.Checked = _Wcisniety_NewGridRadio
+        TSB_C.Checked = _Wcisniety_TSB_C
         Timer1.Enabled = True
 
     End Sub
@@ -233,7 +233,7 @@ Public Class Form_Powiadomienia_SMS
             If DGV_Pytania.SelectedRows(0).Cells("DGV_Pytania_R").Value = False Then
 
                 ' Two CR LF pairs leave a blank line before the warning.
-                Label_Pytanie.Text = Label_Pytanie.Text + Chr(13) + Chr(10) + Chr(13) + Chr(10) + _
+                Label_Pytanie.Text = Label_Pytanie.Text + vbCrLf + vbCrLf + _
                     "!!! Nie rozpoznano pytania !!!"
             End If
 
@@ -293,7 +293,7 @@ Public Class Form_Powiadomienia_SMS
         Call Wczytaj_Pytania()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Wiadomosc_SMS.Click
+    Private Sub TSB_Wiadomosc_SMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Wiadomosc_SMS.Click
         ' Tag starts unset, which counts as False, so the first click collapses the panel. Height
         ' 26 leaves only the 25 px ToolStrip1 showing.
         If TSB_Wiadomosc_SMS.Tag Then
