@@ -81,11 +81,7 @@ Module GenerujDokumenty
         Try
             LogowanieAutomatyczne()
             Dodaj_Pozycje(_ID_Wiadomosci, _Numeracja, _Kontrahent, _Temat, _Opis, _Czy_Pytanie)
-            Try
-                Zapis_Sesji()
-            Catch ex As Exception
-                Throw
-            End Try
+            Zapis_Sesji()
         Catch ex As Exception
             ' The inner exception's message is shown when present.
             If IsNothing(ex.InnerException) = False Then

@@ -243,8 +243,7 @@ Module Module_Powiadomienia_SMS
         _SerialPort.Write("AT+CPMS=" & Chr(34) & "SM" & Chr(34) & vbCrLf)
         System.Threading.Thread.Sleep(500)
 
-        Dim readserialINIT As String
-        readserialINIT = _SerialPort.ReadExisting
+        _SerialPort.ReadExisting()
 
         _SerialPort.Write("AT+CMGL=" & Chr(34) & "rec unread" & Chr(34) & vbCrLf)
         System.Threading.Thread.Sleep(500)
@@ -370,23 +369,22 @@ Module Module_Powiadomienia_SMS
 
         For Each SMS As Object In pom_ListBox1.Items
 
-            Dim SMS_Długość As String
+            Dim SMS_Tekst As String
             Dim d1, d2 As Integer
 
-            SMS_Długość = SMS
+            SMS_Tekst = SMS
             d1 = 0
             d2 = 0
 
-            Dim Sd As String = ""
-            Dim Nd As String = ""
+            Dim Telefon As String = ""
             Dim Data_SMS_Odebrania As String = ""
             Dim Zawartosc As String = ""
 
 
             ' --- Telefon ...
 
-            d1 = InStr(SMS_Długość, Chr(34) & "," & Chr(34), CompareMethod.Binary) + 3
-            d2 = InStr(d1, SMS_Długość, Chr(34), CompareMethod.Binary)
+            d1 = InStr(SMS_Tekst, Chr(34) & "," & Chr(34), CompareMethod.Binary) + 3
+            d2 = InStr(d1, SMS_Tekst, Chr(34), CompareMethod.Binary)
 
             If d2 < d1 Then
 
@@ -394,22 +392,22 @@ Module Module_Powiadomienia_SMS
 
             Else
 
-                Nd = Mid(SMS_Długość, d1, d2 - d1)
-                SMS_Długość = Mid(SMS_Długość, d2 + 1)
+                Telefon = Mid(SMS_Tekst, d1, d2 - d1)
+                SMS_Tekst = Mid(SMS_Tekst, d2 + 1)
 
             End If
 
-            If Nd <> "" Then
+            If Telefon <> "" Then
 
                 ' --- Odebrano dnia ...
 
-                d1 = InStr(SMS_Długość, "," & Chr(34)) + 2
-                SMS_Długość = Mid(SMS_Długość, d1)
+                d1 = InStr(SMS_Tekst, "," & Chr(34)) + 2
+                SMS_Tekst = Mid(SMS_Tekst, d1)
 
                 If d1 >= 4 Then
                     d1 = 1
-                    d2 = InStr(SMS_Długość, Chr(34), CompareMethod.Binary)
-                    Data_SMS_Odebrania = Mid(SMS_Długość, d1, d2 - d1)
+                    d2 = InStr(SMS_Tekst, Chr(34), CompareMethod.Binary)
+                    Data_SMS_Odebrania = Mid(SMS_Tekst, d1, d2 - d1)
 
                 Else
 
@@ -419,14 +417,14 @@ Module Module_Powiadomienia_SMS
 
                 ' --- Zawartość ...
 
-                d1 = InStr(SMS_Długość, vbCrLf, CompareMethod.Binary) + 2
-                Zawartosc = Mid(SMS_Długość, d1)
+                d1 = InStr(SMS_Tekst, vbCrLf, CompareMethod.Binary) + 2
+                Zawartosc = Mid(SMS_Tekst, d1)
 
                 If Zawartosc.Length > 50 Then Zawartosc = "!!! Błędna zawartość SMS-a !!!"
 
                 ' --- Dodanie wiadomości do bazy ...
 
-                JK_Biblioteka_1.Module_JK_Tabele.Tabela_Insert("dbo.JK_SMS_Z", "SMS_Z_Telefon, SMS_Z_Tel_Rozp, SMS_Z_Data, SMS_Z_Pytanie, SMS_Z_Rozpoznane, SMS_Z_Odpowiedz, SMS_Z_Wyslane, SMS_Z_KntID, SMS_Z_CRM_O, SMS_Z_CRM_W", "'" & Replace(Nd, "'", "''") & "',0,'" & Replace(Data_SMS_Odebrania, "'", "''") & "','" & Replace(Zawartosc, "'", "''") & "',0,'',0,0,0,0", "SMS_Z_ID", "SMS_Z_ID", False)
+                JK_Biblioteka_1.Module_JK_Tabele.Tabela_Insert("dbo.JK_SMS_Z", "SMS_Z_Telefon, SMS_Z_Tel_Rozp, SMS_Z_Data, SMS_Z_Pytanie, SMS_Z_Rozpoznane, SMS_Z_Odpowiedz, SMS_Z_Wyslane, SMS_Z_KntID, SMS_Z_CRM_O, SMS_Z_CRM_W", "'" & Replace(Telefon, "'", "''") & "',0,'" & Replace(Data_SMS_Odebrania, "'", "''") & "','" & Replace(Zawartosc, "'", "''") & "',0,'',0,0,0,0", "SMS_Z_ID", "SMS_Z_ID", False)
 
             End If
 
